@@ -20,7 +20,7 @@ Public Class Form1
             getfileforlistbox()
             MsgBox("You choose path for CLEO!!", MsgBoxStyle.Information)
         Catch ex As Exception
-
+            MsgBox("Error to browse CLEO folder!! " & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load

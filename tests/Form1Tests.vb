@@ -6,6 +6,7 @@ Public Class Form1Tests
     Private ReadOnly scriptA As String = Path.Combine(folder, "a.cs")
     Private ReadOnly scriptB As String = Path.Combine(folder, "b.cm")
     Private ReadOnly dialogTexts As New List(Of String)
+    Private ReadOnly dialogs As New HashSet(Of Form)
 
     Public Sub New()
         Directory.CreateDirectory(folder)
@@ -31,6 +32,7 @@ Public Class Form1Tests
                 AddHandler clicker.Tick,
                     Sub()
                         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
+                            dialogs.Add(dialog)
                             Dim controls = dialog.Controls.Cast(Of Control)()
                             dialogTexts.AddRange(controls.Select(Function(c) c.Text))
                             Dim tree = controls.OfType(Of TreeView)().FirstOrDefault()
@@ -100,6 +102,18 @@ Public Class Form1Tests
                       End Sub, folder)
         RunForm("Cancel", Sub(form) form.BroweSAToolStripMenuItem.PerformClick())
         Assert.Equal(folder, File.ReadAllText(dre))
+        ' A dre.txt that can't be written: after the folder dialog a message must tell of it.
+        File.Delete(dre)
+        Directory.CreateDirectory(dre)
+        Try
+            RunForm("OK", Sub(form)
+                              Dim shown = dialogs.Count
+                              form.BroweSAToolStripMenuItem.PerformClick()
+                              Assert.Equal(shown + 2, dialogs.Count)
+                          End Sub, folder)
+        Finally
+            Directory.Delete(dre)
+        End Try
     End Sub
 
     <Fact>
