@@ -15,7 +15,7 @@ Public Class Form1
             ' The chosen path overwrites dre.txt beside the executable so that Form1_Load can
             ' restore it at the next start.
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\dre.txt", foldername.SelectedPath, False)
-            cleofolder = foldername.SelectedPath.ToString
+            cleofolder = foldername.SelectedPath
             cleo()
             getfileforlistbox()
             MsgBox("You choose path for CLEO!!", MsgBoxStyle.Information)
