@@ -29,7 +29,7 @@ Public Class Form1
             ' The saved path is used only if that directory still exists. If the user keeps the
             ' file, this prompt appears again at every start.
             If My.Computer.FileSystem.DirectoryExists(savedfile) Then
-                cleofolder = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\dre.txt")
+                cleofolder = savedfile
                 cleo()
                 getfileforlistbox()
             Else
@@ -98,7 +98,7 @@ Public Class Form1
         Dim cleofoldersearch As String = (My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\Rockstar Games\GTA San Andreas\CLEO")
         If My.Computer.FileSystem.DirectoryExists(cleofoldersearch) Then
             My.Computer.FileSystem.WriteAllText(Application.StartupPath & "\dre.txt", cleofoldersearch, False)
-            cleofolder = (My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\Rockstar Games\GTA San Andreas\CLEO")
+            cleofolder = cleofoldersearch
             cleo()
             getfileforlistbox()
             MsgBox("CLEO folder found!!", MsgBoxStyle.Information)
